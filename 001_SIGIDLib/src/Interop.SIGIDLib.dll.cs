@@ -98,6 +98,57 @@ namespace SIGIDLib
             // release work later on the GC thread.
             System.GC.SuppressFinalize(this);
         }
+
+        /// <summary>
+        /// Unadvises every sink in m_aEventSinkHelpers by its cookie and drops the connection
+        /// point. Before Init has run there is nothing to release.
+        /// </summary>
+        public void Finalize()
+        {
+            if (m_ConnectionPoint == null)
+            {
+                return;
+            }
+            foreach (_DSigIDEvents_SinkHelper sink in m_aEventSinkHelpers)
+            {
+                m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+            }
+            m_aEventSinkHelpers = null;
+            m_ConnectionPoint = null;
+        }
+    }
+
+    /// <summary>
+    /// The control's outgoing dispatch interface. Its IID is the Guid that
+    /// _DSigIDEvents_EventProvider.Init looks the connection point up by. The control raises no
+    /// events, so it has no members.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComImport()]
+    [global::System.Runtime.InteropServices.GuidAttribute("AA8C4331-62FD-41D1-91AD-1F2D6C700804")]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)0x1000)]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute((short)2)]
+    public interface _DSigIDEvents
+    {
+    }
+
+    /// <summary>
+    /// The .NET event view of _DSigIDEvents; the event provider wires it to the connection point.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_DSigIDEvents), typeof(_DSigIDEvents_EventProvider))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)16)]
+    [global::System.Runtime.InteropServices.ComVisible(false)]
+    public interface _DSigIDEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// The coclass interface: it shares the default interface's IID and creates SigIDClass.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComImport()]
+    [global::System.Runtime.InteropServices.GuidAttribute("D0ECF98C-758B-4188-B5E5-3FF499BDCA29")]
+    [global::System.Runtime.InteropServices.CoClassAttribute(typeof(SigIDClass))]
+    public interface SigID : _DSigID, _DSigIDEvents_Event
+    {
     }
 
     /// <summary>
@@ -116,6 +167,26 @@ namespace SIGIDLib
     {
 
         #region Functions and Properties
+
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)]
+        string AutoKeyData
+        {
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            get;
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)]
+        short EncryptionMode
+        {
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            get;
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            set;
+        }
 
         /// <exception cref="T:System.Runtime.InteropServices.COMException">prExportTempFile(System.String filepath, System.Int16 fingernum)</exception>
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -328,6 +399,26 @@ namespace SIGIDLib
     public class SigIDClass : _DSigID, SigID, _DSigIDEvents_Event
     {
         #region Functions and Properties
+
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)]
+        public virtual extern string AutoKeyData
+        {
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            get;
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)]
+        public virtual extern short EncryptionMode
+        {
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            get;
+            [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            set;
+        }
 
         /// <exception cref="T:System.Runtime.InteropServices.COMException">prExportTempFile(System.String filepath, System.Int16 fingernum)</exception>
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
