@@ -41,6 +41,7 @@ Partial Class Form1
     Friend WithEvents cboSize As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmdCurDelay As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form1))
         Me.AxSigID1 = New AxSIGIDLib.AxSigID
@@ -67,6 +68,7 @@ Partial Class Form1
         Me.cboSize = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
+        Me.cmdCurDelay = New System.Windows.Forms.Button
         CType(Me.AxSigID1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
@@ -304,6 +306,14 @@ Partial Class Form1
         Me.Label2.TabIndex = 4
         Me.Label2.Text = "Image Size"
         '
+        'cmdCurDelay
+        '
+        Me.cmdCurDelay.Location = New System.Drawing.Point(208, 264)
+        Me.cmdCurDelay.Name = "cmdCurDelay"
+        Me.cmdCurDelay.Size = New System.Drawing.Size(144, 24)
+        Me.cmdCurDelay.TabIndex = 8
+        Me.cmdCurDelay.Text = "Current Delay"
+        '
         'Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
@@ -315,6 +325,7 @@ Partial Class Form1
         Me.Controls.Add(Me.cmdCloseSensor)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.AxSigID1)
+        Me.Controls.Add(Me.cmdCurDelay)
         Me.MaximizeBox = False
         Me.Name = "Form1"
         Me.Text = "SigID Demo"

@@ -86,7 +86,7 @@ Public Class Form1
         cboUsers.Items.Clear()
         cboUsers.Text = ""
     End Sub
-    Private Sub cmdCurDelay_Click()
+    Private Sub cmdCurDelay_Click() Handles cmdCurDelay.Click
         MsgBox(CStr(AxSigID1.GetResultDelay()) & " milliseconds", 0, "Current Delay")
     End Sub
     Private Sub cmdExpTempFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExpTempFile.Click

@@ -69,6 +69,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub CurrentDelayShowsTheChosenDelay()
+        user.Click("cmdOpenSensor", "OK")
+        user.Find(Of ComboBox)("cboResDelay").SelectedItem = "1/2 second"
+        user.Click("cmdCurDelay", "OK")
+        Assert.Equal({"500 milliseconds"}, user.Messages)
+    End Sub
+
+    <Fact>
     Public Sub ExportFingerprintFileSavesIt()
         sensor.Put(Upright)
         user.Click("cmdOpenSensor", "OK")
