@@ -369,6 +369,10 @@ namespace Stubs
                     foreach (string line in lines.Skip(1))
                     {
                         string[] fields = line.Split('\t');
+                        if (fields.Length != 2)
+                        {
+                            return 1;
+                        }
                         found[fields[0]] = fields[1];
                     }
                 }
