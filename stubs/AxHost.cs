@@ -96,11 +96,9 @@ namespace System.Windows.Forms
 
         public delegate void AboutBoxDelegate();
 
-        private AboutBoxDelegate aboutBox;
-
+        // The real host offers the about box to a designer; there is none here to offer it to.
         protected void SetAboutBoxDelegate(AboutBoxDelegate d)
         {
-            aboutBox = d;
         }
 
         [AttributeUsage(AttributeTargets.Class, Inherited = false)]
@@ -130,28 +128,21 @@ namespace System.Windows.Forms
         }
 
         /// <summary>
-        /// Connects an event sink to the control. The stand-in control raises no events, so the
-        /// connection only holds the two ends until Disconnect.
+        /// Connects an event sink to the control. The stand-in control raises no events, so once
+        /// the two ends are checked there is nothing to hold or to disconnect.
         /// </summary>
         public class ConnectionPointCookie
         {
-            private object source;
-            private object sink;
-
             public ConnectionPointCookie(object source, object sink, Type eventInterface)
             {
                 if (source == null || !eventInterface.IsInstanceOfType(sink))
                 {
                     throw new ArgumentException("No connection point for " + eventInterface.Name + ".");
                 }
-                this.source = source;
-                this.sink = sink;
             }
 
             public void Disconnect()
             {
-                source = null;
-                sink = null;
             }
         }
     }
