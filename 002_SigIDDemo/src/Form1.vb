@@ -91,7 +91,7 @@ Public Class Form1
     End Sub
     Private Sub cmdExpTempFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExpTempFile.Click
         Dim SaveTFT As New SaveFileDialog()
-        ' Any runtime error jumps to ExpTempErr and ends the handler without a message.
+        ' Any runtime error jumps to ExpTempErr, which shows the error.
         On Error GoTo ExpTempErr
 
         SaveTFT.Filter = ("TFT (Topaz Fingerprint Template) Files (*.tft)|*.tft")
@@ -116,18 +116,20 @@ Public Class Form1
         Exit Sub
 
 ExpTempErr:
+        MsgBox("Error saving file." & vbCrLf & vbCrLf & Err.Description, 48, "")
     End Sub
     ''' <summary>
     ''' Holds the template string between Get and Validate. It is "" until a capture succeeds.
     ''' </summary>
     Private strFinTemp As String
     Private Sub cmdGetFinString_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetFinString.Click
-        ' If the control call raises an error, strFinTemp stays "" and the cancel message is
-        ' shown.
+        ' If the control call raises an error, strFinTemp stays "" and the error is shown.
         On Error Resume Next
         strFinTemp = ""
         strFinTemp = AxSigID1.prGetFingerprintString
-        If (strFinTemp <> "") Then
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description & vbCrLf & vbCrLf & "String was not created.", 16, "Error")
+        ElseIf (strFinTemp <> "") Then
 
         Else
             MsgBox("User cancelled enrollment." & vbCrLf & vbCrLf & "String was not created.", 48, "Enrollment Cancelled")
