@@ -173,7 +173,8 @@ namespace Stubs
                 }
                 return 0;
             }
-            catch (Exception e) when (e is IOException || e is UnauthorizedAccessException || e is ExternalException)
+            // Mono's GDI+ throws a plain Exception where .NET throws ExternalException.
+            catch (Exception)
             {
                 return 1;
             }
