@@ -428,9 +428,10 @@ ExpTempErr:
                 result = AxSigID1.WriteTif(SaveImg.FileName)
             End If
 
-            ' Success (0) and error (1) show no message.
+            ' Success (0) shows no message.
             If result = 0 Then
             ElseIf result = 1 Then
+                MsgBox("Error saving file.", 48, "")
             ElseIf result = 2 Then
                 MsgBox("User has canceled operation.", 48, "Image Save Cancelled")
             ElseIf result = 3 Then

@@ -262,6 +262,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub SaveImageThatCannotBeWrittenIsReported()
+        sensor.Put(Upright)
+        user.Click("cmdOpenSensor", "OK")
+        user.Click("cmdSaveImage", sensor.InFolder("missing/finger.bmp"), "OK")
+        Assert.Equal({"Error saving file."}, user.Messages)
+    End Sub
+
+    <Fact>
     Public Sub ValidateWithNoStringCapturedDoesNothing()
         sensor.Put(Upright)
         user.Click("cmdOpenSensor", "OK")
