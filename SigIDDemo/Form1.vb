@@ -220,9 +220,9 @@ ExpTempErr:
         OpenDat.ShowDialog()
 
         If (OpenDat.FileName) <> "" Then
-            Dim [return] As Integer
-            [return] = AxSigID1.dbInit(OpenDat.FileName)
-            If [return] = 0 Then
+            Dim result As Integer
+            result = AxSigID1.dbInit(OpenDat.FileName)
+            If result = 0 Then
                 Dim i As Integer
                 Dim Username As String
                 Username = ""
@@ -259,9 +259,9 @@ ExpTempErr:
                 If AxSigID1.dbListAllUsers <> "" Then
                     cboUsers.SelectedIndex = 0
                 End If
-            ElseIf [return] = 1 Then
+            ElseIf result = 1 Then
                 'fall through and return
-            ElseIf [return] = 2 Then
+            ElseIf result = 2 Then
                 MsgBox("Cannot locate fingerprint sensor.", 48, "Can't Locate Sensor")
             End If
         End If
