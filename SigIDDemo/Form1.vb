@@ -20,7 +20,7 @@ Public Class Form1
         result = AxSigID1.SensorState(1)
 
         If result = 0 Then
-            MsgBox("Initialization successful.", 0, "")
+            MsgBox("Initialization successful.", vbOKOnly, "")
             cmdExpTempFile.Enabled = True
             cmdValTempFile.Enabled = True
             cmdGetFinString.Enabled = True
@@ -32,9 +32,9 @@ Public Class Form1
             cboSize.Enabled = True     'Image resolution
             cmdSaveImage.Enabled = True    'Save Image
         ElseIf result = 1 Then
-            MsgBox("Error initializing fingerprint device.", 16, "")
+            MsgBox("Error initializing fingerprint device.", vbCritical, "")
         ElseIf result = 2 Then
-            MsgBox("Error initializing fingerprint device." & vbCrLf & vbCrLf & "Check to see if device is plugged in.", 48, "Error Initializing Sensor")
+            MsgBox("Error initializing fingerprint device." & vbCrLf & vbCrLf & "Check to see if device is plugged in.", vbExclamation, "Error Initializing Sensor")
         End If
 
         ' The delay is sent even when opening failed. If no entry is selected (index -1), no delay
@@ -78,16 +78,16 @@ Public Class Form1
             cboSize.Enabled = False     'Image resolution
             cmdSaveImage.Enabled = False    'Save Image
         ElseIf result = 2 Then
-            MsgBox("Error closing fingerprint device.", 48, "")
+            MsgBox("Error closing fingerprint device.", vbExclamation, "")
         Else
-            MsgBox("Unhandled error occurred!", 16, "")
+            MsgBox("Unhandled error occurred!", vbCritical, "")
         End If
         ' The user list is cleared whatever the close result was.
         cboUsers.Items.Clear()
         cboUsers.Text = ""
     End Sub
     Private Sub cmdCurDelay_Click() Handles cmdCurDelay.Click
-        MsgBox(CStr(AxSigID1.GetResultDelay()) & " milliseconds", 0, "Current Delay")
+        MsgBox(AxSigID1.GetResultDelay() & " milliseconds", vbOKOnly, "Current Delay")
     End Sub
     Private Sub cmdExpTempFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExpTempFile.Click
         Dim SaveTFT As New SaveFileDialog()
@@ -106,17 +106,17 @@ Public Class Form1
             result = AxSigID1.prExportTempFile(SaveTFT.FileName, 0)
 
             If result = 0 Then
-                MsgBox("File saved successfully.", 0, "")
+                MsgBox("File saved successfully.", vbOKOnly, "")
             ElseIf result = 1 Then
-                MsgBox("Error saving file.", 48, "")
+                MsgBox("Error saving file.", vbExclamation, "")
             ElseIf result = 2 Then
-                MsgBox("User has canceled operation.", 48, "")
+                MsgBox("User has canceled operation.", vbExclamation, "")
             End If
         End If
         Exit Sub
 
 ExpTempErr:
-        MsgBox("Error saving file." & vbCrLf & vbCrLf & Err.Description, 48, "")
+        MsgBox("Error saving file." & vbCrLf & vbCrLf & Err.Description, vbExclamation, "")
     End Sub
     ''' <summary>
     ''' Holds the template string between Get and Validate. It is "" until a capture succeeds.
@@ -128,11 +128,11 @@ ExpTempErr:
         strFinTemp = ""
         strFinTemp = AxSigID1.prGetFingerprintString
         If Err.Number <> 0 Then
-            MsgBox(Err.Description & vbCrLf & vbCrLf & "String was not created.", 16, "Error")
+            MsgBox(Err.Description & vbCrLf & vbCrLf & "String was not created.", vbCritical, "Error")
         ElseIf (strFinTemp <> "") Then
 
         Else
-            MsgBox("User cancelled enrollment." & vbCrLf & vbCrLf & "String was not created.", 48, "Enrollment Cancelled")
+            MsgBox("User cancelled enrollment." & vbCrLf & vbCrLf & "String was not created.", vbExclamation, "Enrollment Cancelled")
         End If
 
     End Sub
@@ -146,13 +146,13 @@ ExpTempErr:
             result = AxSigID1.prValidateFingerprintString(strFinTemp)
 
             If result = 0 Then
-                MsgBox("This is your fingerprint", 64, "MATCH")
+                MsgBox("This is your fingerprint", vbInformation, "MATCH")
             ElseIf result = 1 Then
-                MsgBox("This is not your fingerprint", 16, "NO MATCH")
+                MsgBox("This is not your fingerprint", vbCritical, "NO MATCH")
             ElseIf result = 2 Then
-                MsgBox("User has canceled the verification process", 48, "Cancel")
+                MsgBox("User has canceled the verification process", vbExclamation, "Cancel")
             ElseIf result = 3 Then
-                MsgBox("String is not a valid fingerprint template", 48, "Invalid String")
+                MsgBox("String is not a valid fingerprint template", vbExclamation, "Invalid String")
             End If
 
         End If
@@ -177,10 +177,10 @@ ExpTempErr:
             ElseIf result = 1 Then
                 MsgBox("No match!")
             ElseIf result = 2 Then
-                MsgBox("User Canceled operation", 48, "Cancel")
+                MsgBox("User Canceled operation", vbExclamation, "Cancel")
             Else
                 ' Every return other than 0, 1 or 2 is reported as an invalid template.
-                MsgBox("Template is not valid!", 48, "Invalid")
+                MsgBox("Template is not valid!", vbExclamation, "Invalid")
             End If
 
         End If
@@ -262,7 +262,7 @@ ExpTempErr:
             ElseIf result = 1 Then
                 'fall through and return
             ElseIf result = 2 Then
-                MsgBox("Cannot locate fingerprint sensor.", 48, "Can't Locate Sensor")
+                MsgBox("Cannot locate fingerprint sensor.", vbExclamation, "Can't Locate Sensor")
             End If
         End If
     End Sub
@@ -280,7 +280,7 @@ ExpTempErr:
             ElseIf result = 1 Then
                 'fall thru
             ElseIf result = 2 Then
-                MsgBox("User has canceled the operation", 64, "Cancel")
+                MsgBox("User has canceled the operation", vbInformation, "Cancel")
             End If
 
             ' The list is rebuilt after every enrol attempt, including a cancelled one.
@@ -310,13 +310,13 @@ ExpTempErr:
         ' picked.
         result = AxSigID1.dbValidateID(cboUsers.Text)
         If result = 0 Then
-            MsgBox("You are " & cboUsers.Text, 64, "Identification Success")
+            MsgBox("You are " & cboUsers.Text, vbInformation, "Identification Success")
         ElseIf result = 1 Then
-            MsgBox("You are not " & cboUsers.Text, 48, "Indentification Failure")
+            MsgBox("You are not " & cboUsers.Text, vbExclamation, "Indentification Failure")
         ElseIf result = 2 Then
-            MsgBox("You have cancelled the Validate ID operation", 0, "Cancel")
+            MsgBox("You have cancelled the Validate ID operation", vbOKOnly, "Cancel")
         Else
-            MsgBox("Unhandled Exception Ocurred", 48, "Unhandled Exception")
+            MsgBox("Unhandled Exception Ocurred", vbExclamation, "Unhandled Exception")
         End If
     End Sub
 
@@ -366,15 +366,13 @@ ExpTempErr:
     End Sub
 
     Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
-        Dim Response As String
-        ' Style 52 = 48 (exclamation) + 4 (Yes/No buttons). MsgBox returns 6 for Yes, and the
-        ' comparison converts the stored string back to a number.
-        Response = MsgBox("Are you sure you want to delete all of the users in the database?", 52, "Delet All Users?")
-        If Response = 6.0# Then '6 = vbyes
+        Dim Response As MsgBoxResult
+        Response = MsgBox("Are you sure you want to delete all of the users in the database?", vbExclamation + vbYesNo, "Delet All Users?")
+        If Response = vbYes Then
             AxSigID1.dbDeleteAllUsers()
             cboUsers.Items.Clear()
         Else
-            MsgBox("Deletion aborted", 0, "Aborted")
+            MsgBox("Deletion aborted", vbOKOnly, "Aborted")
         End If
     End Sub
 
@@ -382,13 +380,13 @@ ExpTempErr:
         Dim result As Integer
         result = AxSigID1.dbIdentify()
         If result = 0 Then
-            MsgBox("You are " & AxSigID1.dbGetIdentifiedUser(True), 64, "Found User")
+            MsgBox("You are " & AxSigID1.dbGetIdentifiedUser(True), vbInformation, "Found User")
         ElseIf result = 1 Then
-            MsgBox("You cannot be found in this database", 48, "Not Found")
+            MsgBox("You cannot be found in this database", vbExclamation, "Not Found")
         ElseIf result = 2 Then
-            MsgBox("You have cancelled the Identify operation", 0, "Cancel")
+            MsgBox("You have cancelled the Identify operation", vbOKOnly, "Cancel")
         Else
-            MsgBox("An unhandled exception ocurred", 16, "Error")
+            MsgBox("An unhandled exception ocurred", vbCritical, "Error")
         End If
     End Sub
 
@@ -431,14 +429,14 @@ ExpTempErr:
             ' Success (0) shows no message.
             If result = 0 Then
             ElseIf result = 1 Then
-                MsgBox("Error saving file.", 48, "")
+                MsgBox("Error saving file.", vbExclamation, "")
             ElseIf result = 2 Then
-                MsgBox("User has canceled operation.", 48, "Image Save Cancelled")
+                MsgBox("User has canceled operation.", vbExclamation, "Image Save Cancelled")
             ElseIf result = 3 Then
                 ' On 3 (no fingerprint captured) the sensor is closed before the message and
                 ' reopened afterwards.
                 AxSigID1.SensorState(0)
-                MsgBox("Be sure to press firmly on the fingerprint sensor.", 48, "No Fingerprint Captured")
+                MsgBox("Be sure to press firmly on the fingerprint sensor.", vbExclamation, "No Fingerprint Captured")
                 AxSigID1.SensorState(1)
             End If
 
