@@ -40,11 +40,9 @@ namespace SIGIDLib
             // The out parameter needs a definitely assigned local before the call. The null start
             // also means that if the lookup throws, the field is never assigned.
             global::System.Runtime.InteropServices.UCOMIConnectionPoint tmpConnectionPoint = null;
-            // These 16 bytes are the Guid's binary layout, passed to the byte-array constructor.
-            // The result must be the IID of the outgoing event interface, because
-            // FindConnectionPoint looks the connection point up by exactly this value. Changing
-            // any byte means a different connection point, or none at all.
-            global::System.Guid g = new System.Guid(new byte[] { 49, 67, 140, 170, 253, 98, 209, 65, 145, 173, 31, 45, 108, 112, 8, 4 });
+            // FindConnectionPoint looks the connection point up by the IID of the outgoing event
+            // interface.
+            global::System.Guid g = typeof(_DSigIDEvents).GUID;
             // The Guid is passed by ref because the interop signature declares it that way. A
             // failing HRESULT from the container, for example when it does not source this
             // interface, surfaces as a COMException. In that case the assignments below never run.
@@ -125,8 +123,8 @@ namespace SIGIDLib
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("AA8C4331-62FD-41D1-91AD-1F2D6C700804")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)0x1000)]
-    [global::System.Runtime.InteropServices.InterfaceTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DSigIDEvents
     {
     }
@@ -135,7 +133,7 @@ namespace SIGIDLib
     /// The .NET event view of _DSigIDEvents; the event provider wires it to the connection point.
     /// </summary>
     [global::System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_DSigIDEvents), typeof(_DSigIDEvents_EventProvider))]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)16)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [global::System.Runtime.InteropServices.ComVisible(false)]
     public interface _DSigIDEvents_Event
     {
@@ -152,17 +150,16 @@ namespace SIGIDLib
     }
 
     /// <summary>
-    /// InterfaceType 2 is InterfaceIsIDispatch, so every call below is dispatched by DispId and not
-    /// by vtable slot. Each DispIdAttribute must therefore match the member ID the control exposes.
-    /// Renaming a method is harmless, but changing a DispId calls a different member. TypeLibType
-    /// 0x1010 combines the dispatchable flag (0x1000) with the hidden flag (0x10). PreserveSig on
-    /// these members means the declared return type, such as short, bool or string, is the value
-    /// the call hands back.
+    /// As an IDispatch interface, every call below is dispatched by DispId and not by vtable slot.
+    /// Each DispIdAttribute must therefore match the member ID the control exposes. Renaming a
+    /// method is harmless, but changing a DispId calls a different member. PreserveSig on these
+    /// members means the declared return type, such as short, bool or string, is the value the
+    /// call hands back.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("D0ECF98C-758B-4188-B5E5-3FF499BDCA29")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)0x1010)]
-    [global::System.Runtime.InteropServices.InterfaceTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DSigID
     {
 
@@ -383,18 +380,18 @@ namespace SIGIDLib
     /// <summary>
     /// The Guid here is the coclass CLSID that the runtime uses when it creates the control.
     /// ComSourceInterfaces takes a list of event interface names separated and ended by nulls,
-    /// which is why the string ends in two null characters. TypeLibType 0x22 combines the control
-    /// flag (0x20) with the can-create flag (0x2). Every extern member in this class is virtual and
-    /// has no managed body. The runtime forwards each call to the underlying COM object by its
-    /// DispId, so the DispIds here must match those on _DSigID. Calls that pass strings marshal
-    /// them as BSTRs. A null string reaches the control as a null BSTR, and what the control then
-    /// does is up to it. Returns marked UnmanagedType.Struct come back as a VARIANT that is
-    /// unpacked into a managed object, so callers need to check its runtime type before casting.
+    /// which is why the string ends in two null characters. Every extern member in this class is
+    /// virtual and has no managed body. The runtime forwards each call to the underlying COM object
+    /// by its DispId, so the DispIds here must match those on _DSigID. Calls that pass strings
+    /// marshal them as BSTRs. A null string reaches the control as a null BSTR, and what the
+    /// control then does is up to it. Returns marked UnmanagedType.Struct come back as a VARIANT
+    /// that is unpacked into a managed object, so callers need to check its runtime type before
+    /// casting.
     /// </summary>
     [global::System.Runtime.InteropServices.GuidAttribute("6D051D8F-39E4-4B0F-85A4-BDB67BBCEDA8")]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("SIGIDLib._DSigIDEvents\0\0")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)0x22)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FControl | global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.ComImport()]
     public class SigIDClass : _DSigID, SigID, _DSigIDEvents_Event
     {
